@@ -187,6 +187,6 @@ Public Class ScrapReport
     ''' Infinity or NaN, not an error.
     ''' </summary>
     Public Shared Function ScrapPercent(ByVal ordered As Integer, ByVal scrapped As Short) As Double
-        Return System.Convert.ToDouble(scrapped) / System.Convert.ToDouble(ordered)
+        Return scrapped / ordered
     End Function
 End Class
